@@ -31,9 +31,26 @@ Public Class ToolbarHandler
     End Sub
 
     Public Sub DisableToolbarButtons()
+        MainForm.toolBar1.Buttons("btn_preview").Enabled = False
+        MainForm.toolBar1.Buttons("btn_print").Enabled = False
+        MainForm.toolBar1.Buttons("btn_cut").Enabled = False
+        MainForm.toolBar1.Buttons("btn_copy").Enabled = False
+        MainForm.toolBar1.Buttons("btn_paste").Enabled = False
+        MainForm.toolBar1.Buttons("btn_undo").Enabled = False
+        MainForm.toolBar1.Buttons("btn_redo").Enabled = False
+        MainForm.toolBar1.Buttons("btn_find").Enabled = False
+        MainForm.toolBar1.Buttons("btn_save").Visible = False
+        MainForm.toolBar1.Buttons("btnclose").Visible = False
+        MainForm.TxButtonBar1.Enabled = False
     End Sub
 
     Public Sub EnableToolbarButtons1(ByVal FormName As String)
+        EnableToolbarButtons()
+        MainForm.toolBar1.Buttons("btn_ActionPoint").Visible = True
+        MainForm.toolBar1.Buttons("btn_Guidance").Visible = True
+        MainForm.toolBar1.Buttons("btn_hf_default").Visible = True
+        MainForm.toolBar1.Buttons("btn_hf_firstpage").Visible = True
+        MainForm.toolBar1.Buttons("btn_hf_switch").Visible = True
     End Sub
 #End Region
 
@@ -73,6 +90,8 @@ Public Class ToolbarHandler
                         ChildForm.GoToFirstPage()
                     Case 14
                         ChildForm.GoToDefault()
+                    Case 17
+                        ChildForm.Close()
                 End Select
         End Select
     End Sub
