@@ -6,19 +6,24 @@ Public Class DocumentWindowTests
     Inherits MainWindowTest
 
     <Fact>
-    Sub SaveWritesTheMainTextAndClearsModified()
+    Sub SaveAndReopenKeepTheMainText()
         Click(Main, "btn_new")
         Dim Doc = Document(Main)
         Doc.tx.Text = "Main text"
         Doc.HeaderAttributes()
         Doc.tx.Text = "Header text"
         Assert.Equal(1, FormModified)
-        Doc.FileName = Path.Combine(Path.GetTempPath(), "saved" & Environment.TickCount & ".rtf")
+        Dim Saved = Path.Combine(Path.GetTempPath(), "saved" & Environment.TickCount & ".rtf")
+        Doc.FileName = Saved
         Click(Main, "btn_save")
         Assert.Equal(0, FormModified)
-        Dim Reopened As New RichTextBox
-        Reopened.LoadFile(Doc.FileName)
-        Assert.Equal("Main text", Reopened.Text.TrimEnd())
+        Doc.Close()
+        Answer("Open", Sub(Dialog) Dialog.Controls.OfType(Of ComboBox).First(Function(Box) Box.Text = "").Text = Saved)
+        Click(Main, "btn_open")
+        Assert.Equal(Path.GetFileNameWithoutExtension(Saved), Document(Main).Text)
+        Assert.Equal(Saved, Document(Main).FileName)
+        Assert.Equal("Main text", Document(Main).tx.Text.TrimEnd())
+        Assert.True(Main.toolBar1.Buttons("btn_save").Visible)
     End Sub
 
     <Fact>

@@ -3,7 +3,7 @@ Imports TX_Text_Control_Words
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-'  Tests on the main window as the program makes it (its default instance); it closes after each.
+' Tests on the main window as the program makes it (its default instance); it closes after each.
 Public MustInherit Class MainWindowTest
     Implements IDisposable
     Protected Main As frmMDIParent = MainWindow()
