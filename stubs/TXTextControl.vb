@@ -57,6 +57,7 @@ Namespace TXTextControl
                 Part = value
                 Switching = True
                 If Parts.ContainsKey(value) Then Rtf = Parts(value) Else Clear()
+                ClearUndo()
                 Switching = False
             End Set
         End Property
