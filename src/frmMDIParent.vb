@@ -35,13 +35,7 @@ Public Class frmMDIParent
     End Sub
 
     Public Sub FileNew()
-        Dim ChildForm As New frmMDIChild26Q
-        ChildForm.MdiParent = Me
-        ChildForm.Text = "Untitled"
-        ChildForm.Show()
-        FormModified = 0
-        Handler.EnableToolbarButtons()
-        Handler.HeaderFooterButtonEnable(True)
+        ShowDocument(New frmMDIChild26Q, False)
     End Sub
 
     Public Sub FileOpen(ByVal FromAccessPoint As Boolean)
@@ -54,10 +48,15 @@ Public Class frmMDIParent
 
     Private Sub OpenForm(ByVal FileName As String, ByVal FromAccessPoint As Boolean)
         Dim ChildForm As New frmMDIChild26Q
-        ChildForm.MdiParent = Me
         ChildForm.tx.LoadFile(FileName, RichTextBoxStreamType.RichText)
         ChildForm.FileName = FileName
         ChildForm.Text = IO.Path.GetFileNameWithoutExtension(FileName)
+        ShowDocument(ChildForm, FromAccessPoint)
+    End Sub
+
+    ' A new document window, titled "Untitled" until a file names it, shown unmodified.
+    Private Sub ShowDocument(ByVal ChildForm As frmMDIChild26Q, ByVal FromAccessPoint As Boolean)
+        ChildForm.MdiParent = Me
         ChildForm.Show()
         FormModified = 0
         If FromAccessPoint Then

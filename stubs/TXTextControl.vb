@@ -93,7 +93,7 @@ Namespace TXTextControl
         ' The text laid out on pages of PageSize within PageMargins, as many as it takes.
         Private Function Pages(ByVal DocumentName As String) As PrintDocument
             Dim Document As New PrintDocument
-            Dim Rest As String = Text
+            Dim Rest As String = ""
             Document.DocumentName = DocumentName
             Document.DefaultPageSettings.PaperSize = New PaperSize("Custom", PageSize.Width, PageSize.Height)
             AddHandler Document.BeginPrint, Sub() Rest = Text
