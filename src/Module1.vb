@@ -15,7 +15,7 @@ Module Module1
     Public ApplicationStartupPath As String = ""
 
     Public Sub CheckNCreateFolder(ByVal strFileName As String)
-        If InStr(strFileName, ".") > 0 Then
+        If InStr(strFileName, ".") > 0 AndAlso InStrRev(strFileName, "\") > 0 Then
             strFileName = Mid(strFileName, 1, InStrRev(strFileName, "\") - 1)
             If Not Directory.Exists(strFileName) Then
                 Directory.CreateDirectory(strFileName)
@@ -84,6 +84,8 @@ Module Module1
             DecompressFile(filepath, filepath.ToLower().Replace(".cmp", ".htm"))
             File.Delete(filepath)
         Catch ex As Exception
+            ' A page already in place, shipped without a .Zip, is used as it is; else the page is missing.
+            If Not File.Exists(filepath.ToLower().Replace(".cmp", ".htm")) Then MsgBox("Error extracting " & filepath.ToLower().Replace(".cmp", ".htm") & ": " & ex.Message)
         End Try
     End Sub
 
@@ -138,6 +140,7 @@ Module Module1
             Catch ex As Exception
                 bufferStream.inflateEnd()
                 bufferStream.inflateInit()
+                Throw
             End Try
         Loop
 
@@ -347,6 +350,7 @@ Module Module1
             End If
 
         Loop
+        s.Close()
         Return MyMemoryStream
     End Function
 

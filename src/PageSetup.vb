@@ -45,6 +45,7 @@ Public Class PageSetup
                 Return ps
             End If
         Next
+        Return New System.Drawing.Printing.PaperSize("Custom", DocSize.Width, DocSize.Height)
 
     End Function
 
@@ -56,6 +57,9 @@ Public Class PageSetup
             ReturnValue = MsgBox("Do you want to save the changes you made to form?", MsgBoxStyle.YesNoCancel, "Income Tax Department Forms")
             If ReturnValue = MsgBoxResult.Yes Then
                 FileHandler.FileSaveAs()
+                ' Unsaved, as the save failed or its dialog was cancelled: the form stays open.
+                If Err.Number <> 0 Then MsgBox(Err.Description)
+                If FormModified = 1 Then ReturnValue = MsgBoxResult.Cancel
             ElseIf ReturnValue = MsgBoxResult.No Then
                 frmMDIParent.toolBar1.Buttons("btn_preview").Enabled = False
                 frmMDIParent.toolBar1.Buttons("btn_print").Enabled = False

@@ -165,7 +165,7 @@ Public Class ToolbarHandler
                             ChildForm.Close()
                     End Select
                 Catch ex As Exception
-
+                    MsgBox(ex.Message)
                 End Try
         End Select
     End Sub

@@ -92,6 +92,18 @@ Public Class DocumentWindowTests
     End Sub
 
     <Fact>
+    Sub AFailedSaveOnClosingKeepsTheDocumentOpen()
+        Click(Main, "btn_new")
+        Document(Main).tx.Text = "changed"
+        Dim Told = False
+        Answer("Yes", Sub() Answer("Save", Sub(Dialog) Dialog.Controls.OfType(Of ComboBox).First(Function(Box) Box.Text = "").Text = "/proc/failed.rtf"))
+        Answer("OK", Sub() Told = True)
+        Click(Main, "btnclose")
+        Assert.True(Told)
+        Assert.Single(Main.MdiChildren)
+    End Sub
+
+    <Fact>
     Sub PageSetupSetsPageSizeAndMargins()
         Click(Main, "btn_new")
         Dim tx = Document(Main).tx

@@ -48,6 +48,14 @@ Public Class ExtractionTests
     End Sub
 
     <Fact>
+    Sub ExtractOtherDataSaysWhenNoPageCouldBeHad()
+        Dim Told = False
+        Answer("OK", Sub() Told = True)
+        ExtractOtherData(Folder.Replace("/", "\") & "\nozip\gn.htm")
+        Assert.True(Told)
+    End Sub
+
+    <Fact>
     Sub DecompressFileExtReturnsTheText()
         Assert.Equal("<Form>26Q ₹</Form>", decompressFileExt(New MemoryStream(Zlib("<Form>26Q ₹</Form>")), "", "xml"))
     End Sub
