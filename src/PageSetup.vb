@@ -79,7 +79,7 @@ Public Class PageSetup
                 frmMDIParent.TxButtonBar1.Enabled = False
             End If
         Else
-            ReturnValue = 7
+            ReturnValue = MsgBoxResult.No
         End If
         frmMDIChild26Q.ClosingOption = ReturnValue
         CheckFormSave = ReturnValue
