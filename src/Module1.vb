@@ -154,14 +154,14 @@ Module Module1
         inFileDecom = inFileDecom.ToLower().Replace(".htm", ".cmp")
 
         If inFileDecom.ToLower().Contains(".cmp") Then
-            Dim objectExtension As String = String.Empty
-            objectExtension = outFileDecom.Substring(0, outFileDecom.LastIndexOf("\"c))
-            If Not Directory.Exists(objectExtension) Then
-                Directory.CreateDirectory(objectExtension)
+            Dim outputFolder As String = String.Empty
+            outputFolder = outFileDecom.Substring(0, outFileDecom.LastIndexOf("\"c))
+            If Not Directory.Exists(outputFolder) Then
+                Directory.CreateDirectory(outputFolder)
             End If
-            Dim sourcefile As New FileStream(outFileDecom, FileMode.Create) 'for the destination file
+            Dim destinationFile As New FileStream(outFileDecom, FileMode.Create) 'for the destination file
 
-            Dim vOutput As New zlib.ZOutputStream(sourcefile)
+            Dim vOutput As New zlib.ZOutputStream(destinationFile)
 
             Dim Infile As New FileStream(inFileDecom, FileMode.Open) 'for the source file to copy
 
@@ -171,15 +171,15 @@ Module Module1
             Catch ex As Exception
             Finally
                 'close the streams
-                sourcefile.Close()
+                destinationFile.Close()
                 Infile.Close()
             End Try
         Else
-            Dim objectExtension As String = String.Empty
+            Dim outputFolder As String = String.Empty
 
-            objectExtension = outFileDecom.Substring(0, outFileDecom.LastIndexOf("\"c))
-            If Not Directory.Exists(objectExtension) Then
-                Directory.CreateDirectory(objectExtension)
+            outputFolder = outFileDecom.Substring(0, outFileDecom.LastIndexOf("\"c))
+            If Not Directory.Exists(outputFolder) Then
+                Directory.CreateDirectory(outputFolder)
             End If
             File.Copy(inFileDecom, outFileDecom, True)
         End If
