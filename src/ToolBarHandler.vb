@@ -44,7 +44,7 @@ Public Class ToolbarHandler
         MainForm.TxButtonBar1.Enabled = False
     End Sub
 
-    Public Sub EnableToolbarButtons1(ByVal FormName As String)
+    Public Sub EnableAccessPointToolbarButtons(ByVal FormName As String)
         EnableToolbarButtons()
         MainForm.toolBar1.Buttons("btn_ActionPoint").Visible = True
         MainForm.toolBar1.Buttons("btn_Guidance").Visible = True
@@ -99,7 +99,7 @@ Public Class ToolbarHandler
 
 
 #Region "Toolbar Option Used in File Opened from any Access Points"
-    Public Sub ToolbarClickEventHandler1(ByVal Index As Integer, ByVal FormName As String)
+    Public Sub AccessPointToolbarClickEventHandler(ByVal Index As Integer, ByVal FormName As String)
 
         Select Case Index
 

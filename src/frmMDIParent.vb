@@ -28,9 +28,9 @@ Public Class frmMDIParent
         If ToolbarHandler.FormFileName = "" Then
             Handler.ToolbarClickEventHandler(Index)
         ElseIf ActiveMdiChild Is Nothing Then
-            Handler.ToolbarClickEventHandler1(Index, "")
+            Handler.AccessPointToolbarClickEventHandler(Index, "")
         Else
-            Handler.ToolbarClickEventHandler1(Index, ActiveMdiChild.Text)
+            Handler.AccessPointToolbarClickEventHandler(Index, ActiveMdiChild.Text)
         End If
     End Sub
 
@@ -60,7 +60,7 @@ Public Class frmMDIParent
         ChildForm.Show()
         FormModified = 0
         If FromAccessPoint Then
-            Handler.EnableToolbarButtons1(ChildForm.Text)
+            Handler.EnableAccessPointToolbarButtons(ChildForm.Text)
         Else
             Handler.EnableToolbarButtons()
         End If
