@@ -1,6 +1,5 @@
 Imports ICSharpCode.SharpZipLib.Zip
 Imports System.IO
-Imports System.Text
 Imports System.Security.Cryptography
 
 Module Module1
@@ -35,20 +34,13 @@ Module Module1
         Dim iData As Integer
         Try
             Dim StrPrivateKey As String = "YOUR_PRIVATE_KEY"
-            Dim PrivateKey() As Byte
             Dim StrPassword As String = ""
             Dim DecryptedStream As MemoryStream
             Dim Encrypt_Algo As RijndaelManaged
 
             Dim MyMemoryStream As MemoryStream = Module1.UnZipFiles((filepath.Substring(0, filepath.LastIndexOf("\")) & ".Zip"), filepath.Substring(0, filepath.LastIndexOf("\")), filepath.Trim().Substring(filepath.LastIndexOf("\") + 1, filepath.Length - (filepath.LastIndexOf("\") + 1)), StrPassword, False)
 
-            Dim UE As New UnicodeEncoding()
-            PrivateKey = UE.GetBytes(StrPrivateKey)
-
             Encrypt_Algo = New RijndaelManaged()
-            RealKey = Nothing
-            RealIV = Nothing
-
 
             'call the functions to create and return a key and IV
             RealKey = CreateKey(StrPrivateKey)
@@ -294,14 +286,8 @@ Module Module1
     Public Function UnZipFiles(ByVal zipPathAndFile As String, ByVal outputFolder As String, ByVal strFileToUnzip As String, ByVal password As String, ByVal deleteZipFile As Boolean) As MemoryStream
         Dim s As ZipInputStream
         Dim theEntry As ZipEntry
-        Dim fileName As String
-        Dim counter As Integer = 0
         Dim MyMemoryStream As New MemoryStream()
 
-        Dim msReader As New StreamReader(MyMemoryStream)
-
-        If System.IO.File.Exists(zipPathAndFile) Then
-        End If
         '    create a ZipInputStream to read the bytes from the zip file 
         s = New ZipInputStream(System.IO.File.OpenRead(zipPathAndFile))
 
@@ -311,19 +297,13 @@ Module Module1
         End If
 
         ' *	loop through each file in the archive 
-        fileName = String.Empty
         Do While ((InlineAssignHelper(theEntry, s.GetNextEntry())) IsNot Nothing)
-            counter = (counter + 1)
             If theEntry.Name.ToUpper() = strFileToUnzip.ToUpper().Replace(".HTM", ".CMP") Then
-                Dim directoryName As String = outputFolder
-                Dim fileName1 As String = Path.GetFileName(theEntry.Name)
-
-                If directoryName <> "" Then
-                End If
+                Dim fileName As String = Path.GetFileName(theEntry.Name)
 
                 ' *	extract the matching file 
-                If (fileName1 <> String.Empty) AndAlso (theEntry.Name.IndexOf(".ini") < 0) Then
-                    Dim fullPath As String = directoryName & "\" & theEntry.Name
+                If (fileName <> String.Empty) AndAlso (theEntry.Name.IndexOf(".ini") < 0) Then
+                    Dim fullPath As String = outputFolder & "\" & theEntry.Name
 
                     fullPath = fullPath.Replace("\ ", "\")
                     Dim fullDirPath As String = Path.GetDirectoryName(fullPath)
